@@ -39,6 +39,10 @@ Public Class Main_Frm
         Call UpdateVerif()
     End Sub
 
+    Private Sub Main_Frm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        mouseOffset = New Point(-e.X, -e.Y)
+    End Sub
+
     ''' <summary>
     ''' The form has no border, so this drag is how the window moves; it uses mouseOffset from the
     ''' MouseDown handler added in New.

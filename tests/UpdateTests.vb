@@ -1,0 +1,33 @@
+Public Class UpdateTests
+    <Fact>
+    Sub LoadAsksOnlyWhenTheServedVersionDiffers()
+        OnUi(Sub()
+                 Assert.Empty(Answered(Sub() NewMain()))
+
+                 Serve("2")
+                 Assert.Equal({"Une mise à jour pour 2bout est diponible voulez-vous la télécharger ?"}, Answered(Sub() NewMain()))
+                 Assert.True(Forms.Main_Frm.Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub MenuCheckWithTheSameVersionSaysThereIsNone()
+        OnUi(Sub()
+                 Dim f = NewMain()
+                 Assert.Equal({"Aucune mise à jour disponible"}, Answered(Sub() f.Update_Mnu.PerformClick()))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub FailedDownloadIsLoggedAndLeavesAnEmptyVersionFile()
+        OnUi(Sub()
+                 Dim f = NewMain()
+                 Dim log = Path.Combine(Application.StartupPath, "msgERROR.txt")
+                 Dim before = If(File.Exists(log), File.ReadAllText(log), "")
+                 WithoutServer(Sub() f.Update_Mnu.PerformClick())
+                 Assert.StartsWith(before, File.ReadAllText(log))
+                 Assert.Contains("UpdateVerifClik() -- ", File.ReadAllText(log).Substring(before.Length))
+                 Assert.Equal(0, New FileInfo(Path.Combine(Environment.GetEnvironmentVariable("temp"), "updat2bout.ini")).Length)
+             End Sub)
+    End Sub
+End Class

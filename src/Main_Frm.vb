@@ -211,12 +211,11 @@ Public Class Main_Frm
             My.Computer.Network.DownloadFile(AdressFihUpdt, FolderTemp & "\" & NameFihUpdtSave)
             ' VerifUpdateWeb is an Integer, so the file text must convert to a number; otherwise
             ' the conversion throws and the error is logged.
-            Dim FiReader As StreamReader
             'Read the file 
-            FiReader = New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
-            'Put the content into a string 
-            VerifUpdateWeb = FiReader.ReadToEnd
-            FiReader.Close()
+            Using FiReader As New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
+                'Put the content into a string 
+                VerifUpdateWeb = FiReader.ReadToEnd
+            End Using
 
             Dim regKey As String
             ' This returns Nothing if the key is missing.
@@ -238,12 +237,11 @@ Public Class Main_Frm
         End If
         Try
             My.Computer.Network.DownloadFile(AdressFihUpdt, FolderTemp & "\" & NameFihUpdtSave)
-            Dim FiReader As StreamReader
             'Read the file 
-            FiReader = New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
-            'Put the content into a string 
-            VerifUpdateWeb = FiReader.ReadToEnd
-            FiReader.Close()
+            Using FiReader As New StreamReader(FolderTemp & "\" & NameFihUpdtSave, Encoding.Default)
+                'Put the content into a string 
+                VerifUpdateWeb = FiReader.ReadToEnd
+            End Using
 
             Dim regKey As String
             Dim regValu = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & NameSoft, "VerifUpdate", Nothing)

@@ -217,12 +217,10 @@ Public Class Main_Frm
                 VerifUpdateWeb = FiReader.ReadToEnd
             End Using
 
-            Dim regKey As String
             ' This returns Nothing if the key is missing.
-            Dim regValu = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & NameSoft, "VerifUpdate", Nothing)
-            regKey = regValu
+            Dim regValu As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & NameSoft, "VerifUpdate", Nothing)
 
-            If VerifUpdateWeb <> regKey Then
+            If VerifUpdateWeb <> regValu Then
                 Call AnnonceUpdate() 'Notifie si il ya eune mise à jours 1-Yes / 2-No
             End If
         Catch ex As Exception
@@ -243,11 +241,9 @@ Public Class Main_Frm
                 VerifUpdateWeb = FiReader.ReadToEnd
             End Using
 
-            Dim regKey As String
-            Dim regValu = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & NameSoft, "VerifUpdate", Nothing)
-            regKey = regValu
+            Dim regValu As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\" & NameSoft, "VerifUpdate", Nothing)
 
-            If VerifUpdateWeb <> regKey Then
+            If VerifUpdateWeb <> regValu Then
                 Call AnnonceUpdate() 'Notifie si il ya eune mise à jours 1-Yes / 2-No
             Else
                 MsgBox("Aucune mise à jour disponible", MsgBoxStyle.Information)

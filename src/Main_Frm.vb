@@ -269,15 +269,15 @@ Public Class Main_Frm
 
     Private Sub AlertERROR()
         Try
-            Dim NomDeMonFichier As StreamWriter
-            NomDeMonFichier = File.AppendText(Application.StartupPath + "\msgERROR.txt")
-            NomDeMonFichier.Write("############################################################" + Microsoft.VisualBasic.vbCrLf)
-            NomDeMonFichier.Write(Date.Now & " - " & "2bout error message - Main_Frm " + Microsoft.VisualBasic.vbCrLf)
-            NomDeMonFichier.Write("------------------------------------------------------------" + Microsoft.VisualBasic.vbCrLf)
-            NomDeMonFichier.Write(NotifERROR + Microsoft.VisualBasic.vbCrLf)
-            NomDeMonFichier.Write("############################################################" + Microsoft.VisualBasic.vbCrLf)
-            NomDeMonFichier.WriteLine()
-            NomDeMonFichier.Close()
+            Dim monfichier As StreamWriter
+            monfichier = File.AppendText(Application.StartupPath + "\msgERROR.txt")
+            monfichier.Write("############################################################" + Microsoft.VisualBasic.vbCrLf)
+            monfichier.Write(Date.Now & " - " & "2bout error message - Main_Frm " + Microsoft.VisualBasic.vbCrLf)
+            monfichier.Write("------------------------------------------------------------" + Microsoft.VisualBasic.vbCrLf)
+            monfichier.Write(NotifERROR + Microsoft.VisualBasic.vbCrLf)
+            monfichier.Write("############################################################" + Microsoft.VisualBasic.vbCrLf)
+            monfichier.WriteLine()
+            monfichier.Close()
         Catch ex As Exception
             ' If writing the log fails, the message stays only in NotifERROR and nothing is
             ' written.
